@@ -101,7 +101,7 @@ Public Class common
             ' 0 is ProcessWindowStyle.Normal.
             oPinfo.WindowStyle = iWindowStyle
 
-            Dim oProcess As System.Diagnostics.Process = _
+            Using oProcess As System.Diagnostics.Process = _
                                 System.Diagnostics.Process.Start(oPinfo)
 
             Try
@@ -111,6 +111,7 @@ Public Class common
             Catch Ex As Exception
                 blnResult = True
             End Try
+            End Using
 
         Catch Ex As Exception
             blnResult = True

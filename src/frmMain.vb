@@ -125,6 +125,10 @@ Public Class frmMain
             If txtCopyRight <> "" Then
                 chkCopyRight.Checked = True
             End If
+            ' Tags given by switches turn on ID3 so that SetOption passes them.
+            If txtTitle.Text <> "" Or txtArtist.Text <> "" Or txtComment.Text <> "" Then
+                chkID3.Checked = True
+            End If
         End If
 
         ' Without switches the arguments are plain file names, and the first one is converted by
@@ -199,6 +203,8 @@ Public Class frmMain
 
         'プランの読み込み
         SetPreset()
+        ' SetPreset closes the form when the preset file is missing.
+        If Me.IsDisposed Then Return
 
         'lameの設定を確認
         bError = False
@@ -221,9 +227,9 @@ Public Class frmMain
         ' runs without user input.
         If mMultiEnc Then
             Me.Hide()
-            ' This cuts the four-character extension and any trailing spaces, so "C:\rec\take
-            ' .WAV" becomes "C:\rec\take.mp3".
-            mOutputFile = mInputFile.Substring(0, mInputFile.Length - 4).TrimEnd & ".mp3"
+            ' Without /O: this cuts the four-character extension and any trailing spaces, so
+            ' "C:\rec\take .WAV" becomes "C:\rec\take.mp3".
+            If mOutputFile = "" Then mOutputFile = mInputFile.Substring(0, mInputFile.Length - 4).TrimEnd & ".mp3"
             btnOK_Click(sender, e)
         End If
 
@@ -253,10 +259,13 @@ Public Class frmMain
 
         'プリセットの選択確認
         li = cmbPreset.SelectedIndex
-        If stLamePath(li) = "" Then
+        If li < 0 OrElse stLamePath(li) = "" Then
             MessageBox.Show("Lame.exeが設定されていません。" & vbCrLf & _
                             "設定画面で登録してください。", "未設定の項目があります", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             frmPref.ShowDialog()
+            SetPreset()
+            ' A hidden multi-file form has no OK button to press again.
+            If mMultiEnc Then Me.Close()
             Return
         End If
 

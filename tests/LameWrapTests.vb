@@ -118,6 +118,10 @@ Public Class LameWrapTests
         WriteWav(dir & "c.wav")
         Assert.True(RunProgram(dir, "/I:" & dir & "c.wav /O:%O /C:yes /ND").WaitForExit(60000))
         Assert.True((FrameHeader(dir & "c.mp3")(3) And 8) <> 0, "copyright bit not set")
+
+        ' /O: names the output and /T: alone brings in the ID3 tags.
+        Assert.True(RunProgram(dir, "/I:" & dir & "c.wav /O:" & dir & "named.mp3 /T:Song /ND").WaitForExit(60000))
+        Assert.Contains("Song", Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(dir & "named.mp3")))
     End Sub
 
     <Fact>
