@@ -227,8 +227,8 @@ Public Class frmMain
         ' runs without user input.
         If mMultiEnc Then
             Me.Hide()
-            ' Without /O: this cuts the four-character extension and any trailing spaces, so
-            ' "C:\rec\take .WAV" becomes "C:\rec\take.mp3".
+            ' This cuts the four-character extension and any trailing spaces, so "C:\rec\take
+            ' .WAV" becomes "C:\rec\take.mp3".
             If mOutputFile = "" Then mOutputFile = mInputFile.Substring(0, mInputFile.Length - 4).TrimEnd & ".mp3"
             btnOK_Click(sender, e)
         End If
