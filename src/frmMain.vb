@@ -19,8 +19,8 @@ Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Dim mAepp1 As String
-        Dim OS As String
+        Dim BaseDir As String
+        Dim ExePath As String
         Dim tmp() As String
         Dim i As Integer
         Dim j As Integer
@@ -30,18 +30,18 @@ Public Class frmMain
             System.Diagnostics.FileVersionInfo.GetVersionInfo( _
                 System.Reflection.Assembly.GetExecutingAssembly().Location)
 
-        mAepp1 = System.AppDomain.CurrentDomain.BaseDirectory
+        BaseDir = System.AppDomain.CurrentDomain.BaseDirectory
         ' BaseDirectory ends with "\", so the last split part is empty and dropped.
         ' "C:\Tools\Lame\" rebuilds to the same text, trailing backslash included, and
         ' Lame_wrap.dat is appended to it.
-        tmp = mAepp1.Split("\")
+        tmp = BaseDir.Split("\")
         mAppPath = ""
         For i = 0 To tmp.Count - 2
             mAppPath = mAppPath & tmp(i) & "\"
         Next i
 
         ' This is the full path of this program, used to start it again for the extra files.
-        OS = System.AppDomain.CurrentDomain.BaseDirectory & System.AppDomain.CurrentDomain.FriendlyName
+        ExePath = System.AppDomain.CurrentDomain.BaseDirectory & System.AppDomain.CurrentDomain.FriendlyName
 
         lblVersion.Text = "Copyright (C)Welleto.   Lame Frontend wrapper " & fileVer.FileVersion.ToString
 
@@ -159,7 +159,7 @@ Public Class frmMain
                         ' The program starts itself again with the remaining files plus /nd. Each
                         ' new instance converts its first file and hands the rest on. The last one
                         ' starts an instance with only /nd, which closes at the check below.
-                        lc.ExecProcess(Me.Handle, OS, strFile & " /nd", True, False, 0)
+                        lc.ExecProcess(Me.Handle, ExePath, strFile & " /nd", True, False, 0)
                     End If
                 End If
 
