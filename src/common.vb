@@ -83,7 +83,7 @@ Public Class common
                                 ByVal sParamLine As String, _
                                 Optional ByVal blnUseShell As Boolean = True, _
                                 Optional ByVal blnWait As Boolean = False, _
-                                Optional ByVal iWindowStyle As Integer = 0) As Boolean
+                                Optional ByVal iWindowStyle As Integer = ProcessWindowStyle.Normal) As Boolean
 
         Dim oPinfo As New System.Diagnostics.ProcessStartInfo
         Dim blnResult As Boolean = False
@@ -98,7 +98,6 @@ Public Class common
             oPinfo.ErrorDialog = True
             oPinfo.ErrorDialogParentHandle = ParentHandle
             oPinfo.Verb = "Open"
-            ' 0 is ProcessWindowStyle.Normal.
             oPinfo.WindowStyle = iWindowStyle
 
             Using oProcess As System.Diagnostics.Process = _

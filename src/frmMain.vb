@@ -159,7 +159,7 @@ Public Class frmMain
                         ' The program starts itself again with the remaining files plus /nd. Each
                         ' new instance converts its first file and hands the rest on. The last one
                         ' starts an instance with only /nd, which closes at the check below.
-                        lc.ExecProcess(Me.Handle, ExePath, strFile & " /nd", True, False, 0)
+                        lc.ExecProcess(Me.Handle, ExePath, strFile & " /nd", True, False, ProcessWindowStyle.Normal)
                     End If
                 End If
 
@@ -275,7 +275,7 @@ Public Class frmMain
 
         ' Arguments go as preset options, then the quoted input, then the quoted output.
         lOption = mOption & " """ & mInputFile & """ """ & mOutputFile & """"
-        lc.ExecProcess(Me.Handle, stLamePath(li), lOption, True, True, 2)
+        lc.ExecProcess(Me.Handle, stLamePath(li), lOption, True, True, ProcessWindowStyle.Minimized)
 
         Me.Cursor = Cursors.Default
         ' One conversion per form; it closes after lame is run.
