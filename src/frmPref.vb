@@ -187,15 +187,11 @@ Public Class frmPref
         Dim LL As New ArrayList
         Dim LO As New ArrayList
 
-        Dim iCount As Integer = -1
-
         For i As Integer = 0 To frmMain.stPreset.Count - 1
-            iCount += 1
-            ' iCount moves in step with i, so only the row at iSel is left out.
-            If iSel <> iCount Then
-                LW.Add(frmMain.stPreset(iCount))
-                LL.Add(frmMain.stLamePath(iCount))
-                LO.Add(frmMain.stOption(iCount))
+            If iSel <> i Then
+                LW.Add(frmMain.stPreset(i))
+                LL.Add(frmMain.stLamePath(i))
+                LO.Add(frmMain.stOption(i))
             End If
         Next
 
