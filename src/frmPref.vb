@@ -183,13 +183,13 @@ Public Class frmPref
 
         End If
 
-        Dim LW As New ArrayList
+        Dim LP As New ArrayList
         Dim LL As New ArrayList
         Dim LO As New ArrayList
 
         For i As Integer = 0 To frmMain.stPreset.Count - 1
             If iSel <> i Then
-                LW.Add(frmMain.stPreset(i))
+                LP.Add(frmMain.stPreset(i))
                 LL.Add(frmMain.stLamePath(i))
                 LO.Add(frmMain.stOption(i))
             End If
@@ -200,8 +200,8 @@ Public Class frmPref
         frmMain.stLamePath = New ArrayList
         frmMain.stOption = New ArrayList
 
-        For i As Integer = 0 To LW.Count - 1
-            frmMain.stPreset.Add(LW(i))
+        For i As Integer = 0 To LP.Count - 1
+            frmMain.stPreset.Add(LP(i))
             frmMain.stLamePath.Add(LL(i))
             frmMain.stOption.Add(LO(i))
         Next
@@ -228,7 +228,7 @@ Public Class frmPref
 
     Private Sub btnUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUp.Click
 
-        Dim LW As New ArrayList
+        Dim LP As New ArrayList
         Dim LL As New ArrayList
         Dim LO As New ArrayList
 
@@ -243,18 +243,18 @@ Public Class frmPref
             iCount += 1
             If iSel - 1 = iCount Then
 
-                LW.Add(frmMain.stPreset(iSel))
+                LP.Add(frmMain.stPreset(iSel))
                 LL.Add(frmMain.stLamePath(iSel))
                 LO.Add(frmMain.stOption(iSel))
 
-                LW.Add(frmMain.stPreset(iCount))
+                LP.Add(frmMain.stPreset(iCount))
                 LL.Add(frmMain.stLamePath(iCount))
                 LO.Add(frmMain.stOption(iCount))
 
                 iCount += 1
 
             Else
-                LW.Add(frmMain.stPreset(iCount))
+                LP.Add(frmMain.stPreset(iCount))
                 LL.Add(frmMain.stLamePath(iCount))
                 LO.Add(frmMain.stOption(iCount))
             End If
@@ -264,8 +264,8 @@ Public Class frmPref
         frmMain.stLamePath = New ArrayList
         frmMain.stOption = New ArrayList
 
-        For i As Integer = 0 To LW.Count - 1
-            frmMain.stPreset.Add(LW(i))
+        For i As Integer = 0 To LP.Count - 1
+            frmMain.stPreset.Add(LP(i))
             frmMain.stLamePath.Add(LL(i))
             frmMain.stOption.Add(LO(i))
         Next
@@ -293,7 +293,7 @@ Public Class frmPref
 
     Private Sub btnDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDown.Click
 
-        Dim LW As New ArrayList
+        Dim LP As New ArrayList
         Dim LL As New ArrayList
         Dim LO As New ArrayList
 
@@ -308,18 +308,18 @@ Public Class frmPref
             iCount += 1
             If iSel = iCount Then
 
-                LW.Add(frmMain.stPreset(iCount + 1))
+                LP.Add(frmMain.stPreset(iCount + 1))
                 LL.Add(frmMain.stLamePath(iCount + 1))
                 LO.Add(frmMain.stOption(iCount + 1))
 
-                LW.Add(frmMain.stPreset(iSel))
+                LP.Add(frmMain.stPreset(iSel))
                 LL.Add(frmMain.stLamePath(iSel))
                 LO.Add(frmMain.stOption(iSel))
 
                 iCount += 1
 
             Else
-                LW.Add(frmMain.stPreset(iCount))
+                LP.Add(frmMain.stPreset(iCount))
                 LL.Add(frmMain.stLamePath(iCount))
                 LO.Add(frmMain.stOption(iCount))
             End If
@@ -329,8 +329,8 @@ Public Class frmPref
         frmMain.stLamePath = New ArrayList
         frmMain.stOption = New ArrayList
 
-        For i As Integer = 0 To LW.Count - 1
-            frmMain.stPreset.Add(LW(i))
+        For i As Integer = 0 To LP.Count - 1
+            frmMain.stPreset.Add(LP(i))
             frmMain.stLamePath.Add(LL(i))
             frmMain.stOption.Add(LO(i))
         Next
