@@ -43,7 +43,7 @@ Public Class frmMain
         ' This is the full path of this program, used to start it again for the extra files.
         ExePath = System.AppDomain.CurrentDomain.BaseDirectory & System.AppDomain.CurrentDomain.FriendlyName
 
-        lblVersion.Text = "Copyright (C)Welleto.   Lame Frontend wrapper " & fileVer.FileVersion.ToString
+        lblVersion.Text = "Copyright (C)Welleto.   Lame Frontend wrapper " & fileVer.FileVersion
 
         ' Fields start blank because the switch loop fills a field only while it is still empty.
         chkID3.Checked = False
